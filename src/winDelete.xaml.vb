@@ -1,0 +1,6 @@
+''' <summary>
+''' Interaction logic for winDelete.xaml
+''' </summary>
+Partial Public Class winDelete
+
+End Class
