@@ -54,6 +54,9 @@ Module modSerialization
         Dim returnedArrayList As ArrayList
         Dim binaryformatter2 As BinaryFormatter = New BinaryFormatter()
 
+        ' No file yet means no profiles saved yet
+        If Not File.Exists(fileName) Then Return New ArrayList
+
         'Read the Data back from the File
         ' The FileStream will be closed when done
 
