@@ -111,7 +111,8 @@ Partial Public Class winAddPersonalInfomation
         If Not (msktxtBirthDate.Text = "" OrElse txtCity.Text = "" OrElse txtFirstName.Text = "" OrElse msktxtHeight.Text = "" OrElse txtLastName.Text = "" OrElse txtMedicalConditions.Text = "" OrElse msktxtPhoneNumber.Text = "" OrElse txtState.Text = "" OrElse txtStreetName.Text = "" OrElse txtWeight.Text = "" OrElse msktxtZipCode.Text = "") Then
 
 
-            If IsNumeric(txtWeight.Text) OrElse IsNumeric(msktxtZipCode.Text) OrElse IsNumeric(msktxtPhoneNumber.Text) OrElse IsNumeric(msktxtHeight.Text) Then
+            ' The phone and height texts keep their mask literals, so those two must have every digit filled.
+            If IsNumeric(txtWeight.Text) AndAlso IsNumeric(msktxtZipCode.Text) AndAlso msktxtPhoneNumber.MaskCompleted AndAlso msktxtHeight.MaskCompleted Then
 
                 If IsDate(msktxtBirthDate.Text) Then
 
@@ -174,6 +175,8 @@ Partial Public Class winAddPersonalInfomation
 
 
                     winDataSaved.Show()
+                    ' Lets the notice render before the sleep below.
+                    Dispatcher.Invoke(New Action(Sub() winDataSaved.UpdateLayout()), System.Windows.Threading.DispatcherPriority.Render)
 
                     ' Blocks the UI thread for 400 ms while the confirmation window is open.
                     System.Threading.Thread.Sleep(400)

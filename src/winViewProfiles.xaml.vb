@@ -38,7 +38,8 @@ Partial Public Class winViewProfiles
                     Call serializeClass(arrlstProfiles, strXmlFilePath)
                     Dim w As New winDelete
                     w.Show()
-                    ' The notice stays up for 400 ms, and this window takes no input meanwhile.
+                    Dispatcher.Invoke(New Action(Sub() w.UpdateLayout()), System.Windows.Threading.DispatcherPriority.Render)
+                    ' The notice renders, then stays up for 400 ms, and this window takes no input meanwhile.
                     Thread.Sleep(400)
                     w.Close()
                     Call Me.refreshDataSource()
@@ -46,6 +47,7 @@ Partial Public Class winViewProfiles
                     Call serializeClass(arrlstProfiles, strXmlFilePath)
                     Dim w As New winDelete
                     w.Show()
+                    Dispatcher.Invoke(New Action(Sub() w.UpdateLayout()), System.Windows.Threading.DispatcherPriority.Render)
                     Thread.Sleep(400)
                     w.Close()
                     Call Me.refreshDataSource()

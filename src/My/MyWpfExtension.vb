@@ -80,9 +80,9 @@ Namespace My
                         s_WindowBeingCreated = New Hashtable()
                     End If
                     s_WindowBeingCreated.Add(GetType(T), Nothing)
-
-
-                    Return New T()
+                    Dim window As New T()
+                    s_WindowBeingCreated.Remove(GetType(T))
+                    Return window
                 End If
                 Return instance
             End Function
