@@ -52,7 +52,7 @@ Module modSerialization
     ''' <remarks></remarks>
     Public Function deSerializeClass(ByVal fileName As String) As ArrayList
         Dim returnedArrayList As ArrayList
-        Dim binaryformatter2 As BinaryFormatter = New BinaryFormatter()
+        Dim binaryFormatter As BinaryFormatter = New BinaryFormatter()
 
         ' No file yet means no profiles saved yet
         If Not File.Exists(fileName) Then Return New ArrayList
@@ -62,7 +62,7 @@ Module modSerialization
 
         Dim streamOpenFile As FileStream = New FileStream(fileName, FileMode.Open, FileAccess.Read)
 
-        returnedArrayList = CType(binaryformatter2.Deserialize(streamOpenFile), ArrayList)
+        returnedArrayList = CType(binaryFormatter.Deserialize(streamOpenFile), ArrayList)
 
         streamOpenFile.Close()
 
