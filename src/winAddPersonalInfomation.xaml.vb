@@ -50,11 +50,9 @@ Partial Public Class winAddPersonalInfomation
 
         For Each bloodType In [Enum].GetNames(GetType(PersonalProfile.enumBloodType))
 
-            Dim temp As String = bloodType
-
             ' The combo index is later cast straight back to enumBloodType. Any enum name without
             ' a matching Case adds no item, which would shift every later index.
-            Select Case temp
+            Select Case bloodType
 
                 Case "Opositive"
 
@@ -163,12 +161,9 @@ Partial Public Class winAddPersonalInfomation
                     arrayPersonalProfiles.Add(vPersonalProfile)
 
 
-                    ' serialize into XML file.
-                    Dim sFilePath As String = strXmlFilePath
-
                     ' call the serialization method. It accepts an arraylist object with your objects
                     ' and the file path of the xml file.
-                    Call serializeClass(arrayPersonalProfiles, sFilePath)
+                    Call serializeClass(arrayPersonalProfiles, strXmlFilePath)
 
 
                     Dim winDataSaved As New winAddedProfile
