@@ -4,7 +4,7 @@
 ''' <remarks></remarks>
 Module modGlobal
 
-    Public strXmlFilePath As String = "PersonalProfile.bin"
+    Public strProfileFilePath As String = "PersonalProfile.bin"
 
     Public Sub setStartupForm(ByVal form As winViewProfiles)
         cApplicationWindows.winViewPersonalProfiles = form

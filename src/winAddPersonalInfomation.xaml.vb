@@ -162,8 +162,8 @@ Partial Public Class winAddPersonalInfomation
 
 
                     ' call the serialization method. It accepts an arraylist object with your objects
-                    ' and the file path of the xml file.
-                    Call serializeClass(arrayPersonalProfiles, strXmlFilePath)
+                    ' and the file path of the profile file.
+                    Call serializeClass(arrayPersonalProfiles, strProfileFilePath)
 
 
                     Dim winDataSaved As New winAddedProfile

@@ -33,9 +33,9 @@ Partial Public Class winViewProfiles
                 arrlstProfiles.RemoveAt(Me.lstvProfiles.SelectedIndex)
 
                 ' Either way the file is written again from the whole remaining list.
-                If System.IO.File.Exists(strXmlFilePath) Then
-                    File.Delete(strXmlFilePath)
-                    Call serializeClass(arrlstProfiles, strXmlFilePath)
+                If System.IO.File.Exists(strProfileFilePath) Then
+                    File.Delete(strProfileFilePath)
+                    Call serializeClass(arrlstProfiles, strProfileFilePath)
                     Dim w As New winDelete
                     w.Show()
                     Dispatcher.Invoke(New Action(Sub() w.UpdateLayout()), System.Windows.Threading.DispatcherPriority.Render)
@@ -44,7 +44,7 @@ Partial Public Class winViewProfiles
                     w.Close()
                     Call Me.refreshDataSource()
                 Else
-                    Call serializeClass(arrlstProfiles, strXmlFilePath)
+                    Call serializeClass(arrlstProfiles, strProfileFilePath)
                     Dim w As New winDelete
                     w.Show()
                     Dispatcher.Invoke(New Action(Sub() w.UpdateLayout()), System.Windows.Threading.DispatcherPriority.Render)
@@ -73,7 +73,7 @@ Partial Public Class winViewProfiles
     End Sub
 
     Public Sub setListViewBindings()
-        Me.arrlstProfiles = deSerializeClass(strXmlFilePath)
+        Me.arrlstProfiles = deSerializeClass(strProfileFilePath)
         Me.lstvProfiles.DataContext = Me.arrlstProfiles
     End Sub
 
